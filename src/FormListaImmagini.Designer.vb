@@ -181,7 +181,7 @@ Partial Class FormListaImmagini
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents DataGridViewLista As System.Windows.Forms.DataGridView
+    Public WithEvents DataGridViewLista As System.Windows.Forms.DataGridView
     Friend WithEvents Numero As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -191,5 +191,5 @@ Partial Class FormListaImmagini
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ButtonEsportaLista As System.Windows.Forms.Button
     Friend WithEvents ButtonChiudi As System.Windows.Forms.Button
-    Friend WithEvents LabelNomeCartella As System.Windows.Forms.Label
+    Public WithEvents LabelNomeCartella As System.Windows.Forms.Label
 End Class
