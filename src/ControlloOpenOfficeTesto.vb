@@ -271,7 +271,7 @@ Public Class ControlloOpenOfficeTesto
         Dim Coordinata As String = Chr(64 + QualeColonna) & CStr(QualeRiga)
         OggCella = OggTabella.getCellByName(Coordinata)
         OggCursoreTesto = OggCella.createTextCursor
-        OggCursoreTesto.setPropertyValue("CharColor", ColoreConvertito(Colore))
+        OggCursoreTesto.setPropertyValue("CharColor", ConvertiEsadecimale(ColoreConvertito(Colore)))
         OggCursoreTesto.SetPropertyValue("CharFontName", "Verdana")
         OggCursoreTesto.SetPropertyValue("CharHeight", 12)
         OggCursoreTesto.SetPropertyValue("CharShadowed", False)
@@ -557,8 +557,7 @@ Public Class ControlloOpenOfficeTesto
         NomeFileSalvato = NomeFile
     End Sub
     Public Sub ChiudiDocumento()
-        ' Only drops these references. No close call is made on the document, which stays open in
-        ' the suite.
+        OggDocumento.Close(True)
         OggDocumento = Nothing
         OggServiceManager = Nothing
     End Sub

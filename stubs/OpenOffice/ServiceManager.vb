@@ -9,6 +9,8 @@ Public Class ServiceManager
         Select Case Servizio
             Case "com.sun.star.frame.Desktop"
                 Return New Desktop
+            Case "com.sun.star.graphic.GraphicProvider"
+                Return New GraphicProvider
         End Select
         Throw New ArgumentException("Servizio sconosciuto: " & Servizio)
     End Function
@@ -57,6 +59,15 @@ Public Class Desktop
     ''' </summary>
     Public Shared Function Percorso(ByVal Url As String) As String
         Return Url.Substring("file:///".Length).Replace("|", ":").Replace("%20", " ")
+    End Function
+End Class
+
+Public Class GraphicProvider
+    ''' <summary>
+    ''' The picture in the file that the URL among the properties names; a missing file throws.
+    ''' </summary>
+    Public Function queryGraphic(ByVal Proprieta As Object()) As Object
+        Return System.Drawing.Image.FromFile(Desktop.Percorso(Proprieta.Single(Function(Voce) Voce.Name = "URL").Value))
     End Function
 End Class
 
