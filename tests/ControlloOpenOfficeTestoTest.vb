@@ -1,6 +1,7 @@
 Imports OpenOffice
 
 Public Class ControlloOpenOfficeTestoTest
+    Implements IDisposable
     Private ReadOnly Testo As New ControlloOpenOfficeTesto
     Private ReadOnly Cartella As String = IO.Path.Combine(IO.Path.GetTempPath(), "testo " & Guid.NewGuid().ToString()) & "/"
     Private ReadOnly Data As String = Today.Day & "_" & Today.Month & "_" & Today.Year
@@ -9,6 +10,10 @@ Public Class ControlloOpenOfficeTestoTest
         IO.Directory.CreateDirectory(Cartella)
         Testo.ControllaPresenzaOpenOffice()
         Assert.True(Testo.OpenOfficePresente)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        IO.Directory.Delete(Cartella, True)
     End Sub
 
     Private Function NuovoDocumento() As TextDocument
