@@ -10,11 +10,12 @@ Public Class SpreadsheetDocument
     ''' Contenuto fills the first sheet: a line a row, cells split by tabs.
     ''' </summary>
     Public Sub New(ByVal Contenuto As String)
+        Dim Foglio = Fogli.getByIndex(0)
         Dim Righe = Contenuto.Replace(vbCr, "").Split(vbLf)
         For Riga = 0 To Righe.Length - 1
             Dim Celle = Righe(Riga).Split(vbTab)
             For Colonna = 0 To Celle.Length - 1
-                If Celle(Colonna) <> "" Then getSheets().getByIndex(0).getCellByPosition(Colonna, Riga).SetString(Celle(Colonna))
+                If Celle(Colonna) <> "" Then Foglio.getCellByPosition(Colonna, Riga).SetString(Celle(Colonna))
             Next
         Next
     End Sub
