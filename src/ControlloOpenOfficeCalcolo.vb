@@ -82,9 +82,9 @@ Public Class ControlloOpenOfficeCalcolo
     'converte colore
     Private Function ColoreConvertito(ByVal ColoreDaConvertire As Double) As String
         Dim StringaEsa As String
-        StringaEsa = Hex(ColoreDaConvertire)
-        ' Hex gives RRGGBB for a colour value, so the pairs are swapped. Example: "123456" becomes
-        ' "563412". Needs exactly six hex digits: "FF" comes back as "FF".
+        StringaEsa = Hex(ColoreDaConvertire).PadLeft(6, "0"c)
+        ' Hex gives RRGGBB for a colour value, padded to six digits, so the pairs are swapped.
+        ' Example: "123456" becomes "563412", and "FF" becomes "FF0000".
         ColoreConvertito = Mid(StringaEsa, 5, 2) & Mid(StringaEsa, 3, 2) & Mid(StringaEsa, 1, 2)
     End Function
 
@@ -167,28 +167,28 @@ Public Class ControlloOpenOfficeCalcolo
         ' to IntervalloDiCelle, which must be set first by ImpostaIntervalloCelle, UnisciCelle or
         ' StampaGriglia.
         PuntarePenna = OggFoglio.LeftBorder
-        PuntarePenna.InnerLineWidth = 1
+        PuntarePenna.OuterLineWidth = 1
         PuntarePenna.Color = 0
         IntervalloDiCelle.SetPropertyValue("LeftBorder", PuntarePenna)
     End Sub
     Public Sub InserisciBordoDestra()
         Dim PuntarePenna
         PuntarePenna = OggFoglio.LeftBorder
-        PuntarePenna.InnerLineWidth = 1
+        PuntarePenna.OuterLineWidth = 1
         PuntarePenna.Color = 0
         IntervalloDiCelle.SetPropertyValue("RightBorder", PuntarePenna)
     End Sub
     Public Sub InserisciBordoSopra()
         Dim PuntarePenna
         PuntarePenna = OggFoglio.LeftBorder
-        PuntarePenna.InnerLineWidth = 1
+        PuntarePenna.OuterLineWidth = 1
         PuntarePenna.Color = 0
         IntervalloDiCelle.SetPropertyValue("TopBorder", PuntarePenna)
     End Sub
     Public Sub InserisciBordoSotto()
         Dim PuntarePenna
         PuntarePenna = OggFoglio.LeftBorder
-        PuntarePenna.InnerLineWidth = 1
+        PuntarePenna.OuterLineWidth = 1
         PuntarePenna.Color = 0
         IntervalloDiCelle.SetPropertyValue("BottomBorder", PuntarePenna)
     End Sub

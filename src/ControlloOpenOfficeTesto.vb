@@ -72,13 +72,13 @@ Public Class ControlloOpenOfficeTesto
         End Try
     End Function
     ''' <summary>
-    ''' Swaps the first and last byte pairs of the hex text, e.g. "FF8000" gives "0080FF". This
-    ''' assumes Hex returns exactly six digits; with fewer, the pairs shift.
+    ''' Swaps the first and last byte pairs of the hex text, padded to six digits, e.g. "FF8000"
+    ''' gives "0080FF" and "FF" gives "FF0000".
     ''' </summary>
     Private Function ColoreConvertito(ByVal ColoreDaConvertire As Double) As String
         Dim Stringa As String
         Dim TmpString As String
-        Stringa = Hex(ColoreDaConvertire)
+        Stringa = Hex(ColoreDaConvertire).PadLeft(6, "0"c)
         TmpString = Mid(Stringa, 5, 2) & Mid(Stringa, 3, 2) & Mid(Stringa, 1, 2)
         ColoreConvertito = TmpString
     End Function
@@ -302,7 +302,8 @@ Public Class ControlloOpenOfficeTesto
     Public Sub InserisciLinea()
         If Not OpenOfficeInstallato Then Exit Sub
         OggTesto = OggCursoreTesto.getText()
-        OggTesto.insertControlCharacter(OggCursoreTesto, "com.sun.star.text.ControlCharacter.LINE_BREAK", False)
+        ' 1 is com.sun.star.text.ControlCharacter.LINE_BREAK.
+        OggTesto.insertControlCharacter(OggCursoreTesto, 1, False)
     End Sub
 #End Region
 

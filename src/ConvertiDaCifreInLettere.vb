@@ -161,8 +161,8 @@ Public Class ConvertiDaCifreInLettere
         End If
         Decimali = Numero - Decimal.Truncate(Numero)
         If Decimali > 0 Then 'ci sono decimali
-            StrNumero = Decimali.ToString.Substring(2)
-            ' This counts the decimal's scale, so 12.100 throws although it equals 12.1.
+            ' Trailing zeros are dropped, so 12.100 reads as 12.1.
+            StrNumero = Decimali.ToString.Substring(2).TrimEnd("0"c)
             If StrNumero.Length > 2 Then
                 Throw New NotSupportedException("I decimali non possono essere più di due")
             End If

@@ -163,19 +163,21 @@ Public Class TastieraFrecce
 
     ''' <summary>
     ''' Moves the highlight one step forward in index order, wrapping from 4 to 0 and skipping
-    ''' disabled keys. The timer uses this to scan in single-switch mode.
+    ''' disabled keys; with every key disabled it stays where it is. The timer uses this to scan
+    ''' in single-switch mode.
     ''' </summary>
     Public Sub CasellaADestra()
 
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColorePulsante
         PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoPulsante
 
+        Dim Partenza As Integer = m_PulsanteControlloSelezionato
         Do
             m_PulsanteControlloSelezionato += 1
             If m_PulsanteControlloSelezionato > PulsantiTastiera.Length - 1 Then
                 m_PulsanteControlloSelezionato = 0
             End If
-        Loop While Not PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled
+        Loop While Not PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled And m_PulsanteControlloSelezionato <> Partenza
 
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColoreScansione
         PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoScansione
@@ -190,12 +192,13 @@ Public Class TastieraFrecce
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColorePulsante
         PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoPulsante
 
+        Dim Partenza As Integer = m_PulsanteControlloSelezionato
         Do
             m_PulsanteControlloSelezionato -= 1
             If m_PulsanteControlloSelezionato < 0 Then
                 m_PulsanteControlloSelezionato = PulsantiTastiera.Length - 1
             End If
-        Loop While Not PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled
+        Loop While Not PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled And m_PulsanteControlloSelezionato <> Partenza
 
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColoreScansione
         PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoScansione

@@ -232,28 +232,34 @@ Public Class TastieraNumeri
 
     Public Sub CasellaADestra()
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColorePulsante
-        ' Skips disabled keys and wraps from 12 to 0. At least one key must be enabled for the
-        ' loop to end.
+        PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoPulsante
+        ' Skips disabled keys and wraps from 12 to 0. With every key disabled the highlight stays
+        ' where it is.
+        Dim Partenza As Integer = m_PulsanteControlloSelezionato
         Do
             m_PulsanteControlloSelezionato += 1
             If m_PulsanteControlloSelezionato > PulsantiTastiera.Length - 1 Then
                 m_PulsanteControlloSelezionato = 0
             End If
-        Loop Until PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled = True
+        Loop Until PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled = True Or m_PulsanteControlloSelezionato = Partenza
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColoreScansione
+        PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoScansione
     End Sub
 
 
     Public Sub CasellaASinistra()
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColorePulsante
+        PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoPulsante
         ' Same as moving right, but wraps from 0 to 12.
+        Dim Partenza As Integer = m_PulsanteControlloSelezionato
         Do
             m_PulsanteControlloSelezionato -= 1
             If m_PulsanteControlloSelezionato < 0 Then
                 m_PulsanteControlloSelezionato = PulsantiTastiera.Length - 1
             End If
-        Loop Until PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled = True
+        Loop Until PulsantiTastiera(m_PulsanteControlloSelezionato).Enabled = True Or m_PulsanteControlloSelezionato = Partenza
         PulsantiTastiera(m_PulsanteControlloSelezionato).BackColor = m_ColoreScansione
+        PulsantiTastiera(m_PulsanteControlloSelezionato).ForeColor = m_ColoreTestoScansione
     End Sub
 
     Private Sub ButtonCancella_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonCancella.MouseUp

@@ -38,7 +38,7 @@ Public Class ControlloOpenOfficeCalcoloTest
         Assert.Equal(2, Foglio.getCellByPosition(1, 3).HoriJustify)
         For Each Bordo In {("TopBorder", 0, 4), ("TopBorder", 1, 4), ("LeftBorder", 0, 5), ("LeftBorder", 2, 5), ("BottomBorder", 1, 5)}
             Dim Linea As BorderLine = Foglio.getCellByPosition(Bordo.Item2, Bordo.Item3).Proprieta(Bordo.Item1)
-            Assert.Equal({1, 0}, {Linea.InnerLineWidth, Linea.Color})
+            Assert.Equal({1, 0}, {Linea.OuterLineWidth, Linea.Color})
         Next
         Assert.False(Foglio.getCellByPosition(1, 5).Proprieta.ContainsKey("LeftBorder"))
         Assert.Equal(3000, Foglio.getColumns().getByIndex(1).Width)

@@ -59,6 +59,7 @@ Public Class ControlloOpenOfficeTestoTest
         Testo.InserisciTestoCentratoNellaCella(2, 2, "dieci")
         Testo.InserisciTestoColoratoNellaCella(3, 2, "blu", CStr(RGB(0, 0, 255)))
         Testo.InserisciTestoColoratoNellaCella(3, 2, "!", CStr(RGB(0, 128, 255)))
+        Testo.InserisciTestoColoratoNellaCella(2, 1, "rosso", CStr(RGB(255, 0, 0)))
         Testo.ColoraSfondoTabella()
 
         Dim Tabella As TextTable = Documento.Text.Contenuti.Single()
@@ -68,6 +69,7 @@ Public Class ControlloOpenOfficeTestoTest
         Assert.Equal({0, 2}, {"CharColor", "ParaAdjust"}.Select(Function(Nome) Attributo(Tabella.getCellByName("A2"), "Anna", Nome)))
         Assert.Equal(3, Attributo(Tabella.getCellByName("B2"), "dieci", "ParaAdjust"))
         Assert.Equal(Enumerable.Repeat(Of Object)(CLng(&H0080FF), 4), Colori(Tabella.getCellByName("C2")))
+        Assert.Equal(Enumerable.Repeat(Of Object)(CLng(&HFF0000), 5), Colori(Tabella.getCellByName("B1")))
         Assert.Equal({False, 13421823}, {Tabella.Proprieta("BackTransparent"), Tabella.Proprieta("BackColor")})
     End Sub
 

@@ -50,6 +50,7 @@ Public Class ConvertiDaCifreInLettereTest
     Public Sub EuroScriveSempreDueCifreDiCentesimi()
         Assert.Equal("SETTE/00", ConvertiDaCifreInLettere.EuroInLettere(7, Formato))
         Assert.Equal("DODICI/05", ConvertiDaCifreInLettere.EuroInLettere(12.05D, Formato))
+        Assert.Equal("DODICI/10", ConvertiDaCifreInLettere.EuroInLettere(2.20D * 5.50D, Formato))
     End Sub
 
     <Fact>

@@ -35,6 +35,10 @@ Public Class TastieraFrecceTest
         Assert.Equal(2, Tastiera.PulsanteConfermato)
         Tastiera.CasellaASinistra()
         Assert.Equal(0, Tastiera.PulsanteConfermato)
+        Tastiera.Enabled = False
+        Assert.True(Task.Run(Sub() Tastiera.CasellaADestra()).Wait(2000))
+        Assert.True(Task.Run(Sub() Tastiera.CasellaASinistra()).Wait(2000))
+        Assert.Equal(0, Tastiera.PulsanteConfermato)
     End Sub
 
     <Fact>

@@ -153,7 +153,7 @@ Public Class Row
 End Class
 
 Public Class BorderLine
-    Public InnerLineWidth As Integer
+    Public OuterLineWidth As Integer
     Public Color As Integer
 End Class
 

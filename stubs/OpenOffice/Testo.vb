@@ -52,10 +52,10 @@ Public Class Text
     End Sub
 
     ''' <summary>
-    ''' The one control character the callers use is the line break.
+    ''' Carattere is the ControlCharacter code: 0 ends the paragraph, 1 breaks the line.
     ''' </summary>
-    Public Sub insertControlCharacter(ByVal Cursore As TextCursor, ByVal Carattere As Object, ByVal Assorbi As Boolean)
-        insertString(Cursore, vbLf, Assorbi)
+    Public Sub insertControlCharacter(ByVal Cursore As TextCursor, ByVal Carattere As Short, ByVal Assorbi As Boolean)
+        insertString(Cursore, {vbCr, vbLf}(Carattere), Assorbi)
     End Sub
 
     Public Sub insertTextContent(ByVal Cursore As TextCursor, ByVal Contenuto As Object, ByVal Assorbi As Boolean)
