@@ -77,10 +77,8 @@ Public Class ControlloOpenOfficeTesto
     ''' </summary>
     Private Function ColoreConvertito(ByVal ColoreDaConvertire As Double) As String
         Dim Stringa As String
-        Dim TmpString As String
         Stringa = Hex(ColoreDaConvertire).PadLeft(6, "0"c)
-        TmpString = Mid(Stringa, 5, 2) & Mid(Stringa, 3, 2) & Mid(Stringa, 1, 2)
-        ColoreConvertito = TmpString
+        ColoreConvertito = Mid(Stringa, 5, 2) & Mid(Stringa, 3, 2) & Mid(Stringa, 1, 2)
     End Function
 
 #End Region
@@ -540,7 +538,7 @@ Public Class ControlloOpenOfficeTesto
         End If
 
         Dim Proprietaop(1) As Object
-        Dim Data As String = (Today.Day & "_" & Today.Month & "_" & Today.Year).ToString
+        Dim Data As String = Today.Day & "_" & Today.Month & "_" & Today.Year
         Dim i As Integer = 1
         ' Cartella is concatenated directly, so it must end with a path separator. With an empty
         ' name the file name starts with "-".

@@ -23,8 +23,7 @@ Public Class ErroriPlayer
         ' Buffer of 256 characters, with its capacity passed as the length limit. The return value
         ' is not checked.
         mciGetErrorString(errorCode, buffer, buffer.Capacity)
-        Dim retval As String = buffer.ToString()
-        Return retval
+        Return buffer.ToString()
     End Function
 
 End Class

@@ -69,11 +69,8 @@ Public Class EsattiErratiOrizzontale
     ''' </summary>
     Public Sub ImpostaImmagini(ByVal NomeFileImmagineSi As String, ByVal NomeFileImmagineNo As String)
         Try
-            Dim Immagine As Bitmap
-            Dim Disco As Bitmap = New Bitmap(NomeFileImmagineSi)
-            ImgSi.Image = Disco
-            Immagine = New Bitmap(NomeFileImmagineNo)
-            ImgNo.Image = Immagine
+            ImgSi.Image = New Bitmap(NomeFileImmagineSi)
+            ImgNo.Image = New Bitmap(NomeFileImmagineNo)
         Catch ex As Exception
         End Try
     End Sub
