@@ -253,21 +253,21 @@ Public Class ControlloOpenOfficeCalcolo
         OggStyle.HeaderIsOn = False
         OggStyle.FooterIsOn = False
 
-        Dim AltezzaMaxFogliCalcolo As Integer
-        AltezzaMaxFogliCalcolo = 0
+        Dim LarghezzaMaxFoglioCalcolo As Integer
+        LarghezzaMaxFoglioCalcolo = 0
         If Orizzontale Then
             OggStyle.IsLandscape = True
             OggStyle.Width = 29700
             OggStyle.Height = 21000
             ' Usable landscape width is 29700 - 700 - 700 = 28300, so 27500 fits inside the
             ' margins.
-            AltezzaMaxFogliCalcolo = 27500
+            LarghezzaMaxFoglioCalcolo = 27500
         Else
             OggStyle.IsLandscape = False
             OggStyle.Width = 21000
             OggStyle.Height = 29700
             ' Usable portrait width is 21000 - 1400 = 19600, so 19500 fits inside the margins.
-            AltezzaMaxFogliCalcolo = 19500
+            LarghezzaMaxFoglioCalcolo = 19500
         End If
         OggStyle.LeftMargin = 700
         OggStyle.RightMargin = 700
@@ -318,7 +318,7 @@ Public Class ControlloOpenOfficeCalcolo
                 ' Each visible column gets its pixel share of the usable width, in 1/100 mm.
                 ' Example: grid widths 100 and 300 px (total 400) in landscape give 27500*100/400
                 ' = 6875 and 20625.
-                OggColonnaFC.Width = (AltezzaMaxFogliCalcolo * DataGridViewDaStampare.Columns(Colonna).Width) / larghezzaTotaleColonneTabellaDiPartenza
+                OggColonnaFC.Width = (LarghezzaMaxFoglioCalcolo * DataGridViewDaStampare.Columns(Colonna).Width) / larghezzaTotaleColonneTabellaDiPartenza
                 End If
             Next Colonna
         Catch ex As Exception

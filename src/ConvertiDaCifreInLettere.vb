@@ -20,18 +20,18 @@ Public Class ConvertiDaCifreInLettere
 
     Public Shared Function NumeroInLettere(ByVal Numero As Decimal) As String
         Dim Decimali As Decimal
-        Dim Lunghezza As Short
+        Dim PosizioneEsponente As Short
         Dim Contatore As Byte
         Dim Conversione As String = ""
         ' In G21 a Decimal switches to scientific notation once its integer part needs more than
         ' 21 digits, which the seven groups of three below cannot hold.
         Dim StrNumero As String = Numero.ToString("G21")
-        Lunghezza = StrNumero.IndexOf("E")
-        If Lunghezza <> -1 Then
+        PosizioneEsponente = StrNumero.IndexOf("E")
+        If PosizioneEsponente <> -1 Then
             Throw New OverflowException("Numero troppo lungo per essere convertito")
         End If
         Decimali = Numero - Decimal.Truncate(Numero)
-        Dim RegistroLoop As Short
+        Dim PosizioneTerzina As Short
         ' The fraction digits are read as a whole number, scale included: 12.5 gives dodici e
         ' cinque, 12.50 gives dodici e cinquanta. Substring(2) drops the leading 0 and separator.
         If Decimali > 0 Then
@@ -45,16 +45,16 @@ Public Class ConvertiDaCifreInLettere
             ' group name. For example 2001 gives "002" as Due plus mila, then "001" as Uno, so
             ' DuemilaUno.
             StrNumero = StrNumero.PadLeft(21, "0")
-            RegistroLoop = 0
+            PosizioneTerzina = 0
             Do
                 Contatore += 1
-                Dim StrParziale As String = StrNumero.Substring(RegistroLoop, 3)
+                Dim StrParziale As String = StrNumero.Substring(PosizioneTerzina, 3)
                 ' Empty groups add nothing, so 1000000 yields only Unmilione.
                 If CInt(StrParziale) > 0 Then _
                     Conversione &= RisolviTerzina(StrParziale) _
                     & GruppoInParola(Contatore, CInt(StrParziale) = 1)
-                RegistroLoop += 3
-            Loop Until RegistroLoop > 18
+                PosizioneTerzina += 3
+            Loop Until PosizioneTerzina > 18
         End If
         Return Conversione
     End Function
@@ -152,11 +152,11 @@ Public Class ConvertiDaCifreInLettere
     ''' </summary>
     Public Shared Function EuroInLettere(ByVal Numero As Decimal) As String
         Dim Decimali As Decimal
-        Dim Lunghezza As Short
+        Dim PosizioneEsponente As Short
         Dim Conversione As String = ""
         Dim StrNumero As String = Numero.ToString("G21")
-        Lunghezza = StrNumero.IndexOf("E")
-        If Lunghezza <> -1 Then
+        PosizioneEsponente = StrNumero.IndexOf("E")
+        If PosizioneEsponente <> -1 Then
             Throw New OverflowException()
         End If
         Decimali = Numero - Decimal.Truncate(Numero)
